@@ -146,7 +146,7 @@ Public Class FrmMain
         ' reply still lets it continue.
         Try
             'Test de la connexion Internet (Ordinateur connecté à l'équipement réseau et l'a connexion Internet)
-            If My.Computer.Network.Ping("www.google.com") Then
+            If My.Computer.Network.Ping(ConfigurationManager.AppSettings("HoteConnexionInternet")) Then
                 'Connexion fonctionnelle
             End If
         Catch ex As Exception
@@ -554,7 +554,7 @@ Public Class FrmMain
 
         Try
             'Test de la connexion Internet (Ordinateur connecté à l'équipement réseau et l'a connexion Internet)
-            If My.Computer.Network.Ping("www.google.com") Then
+            If My.Computer.Network.Ping(ConfigurationManager.AppSettings("HoteConnexionInternet")) Then
                 'Connexion fonctionnelle
             End If
         Catch ex As Exception
@@ -586,10 +586,8 @@ Public Class FrmMain
                 Exit Sub
             End If
         Catch ex As Exception
-            ' The match is on the exact French message text, including a non-breaking space
-            ' (ChrW(160)). When the runtime reports the 530 reply in another language, the message
-            ' differs and the test stops with an error.
-            If ex.Message = "Le serveur distant a retourné une erreur" & ChrW(160) & ": (530) Non connecté." Then
+            ' The 530 reply is recognised by its status code, whatever the language of the message.
+            If TryCast(TryCast(ex, System.Net.WebException)?.Response, System.Net.FtpWebResponse)?.StatusCode = System.Net.FtpStatusCode.NotLoggedIn Then
                 'Do Nothing
             Else
                 'Lien non valide
@@ -617,8 +615,8 @@ Public Class FrmMain
                     Dim response As System.Net.FtpWebResponse = Nothing
                     request = System.Net.WebRequest.Create(lien2)
                     ' The user name and password come from the settings dialog each time a pass
-                    ' starts.
-                    request.Credentials = New System.Net.NetworkCredential(FrmPara.TextBox3.Text, FrmPara.TextBox4.Text)
+                    ' starts, read on the UI thread, whose FrmPara holds what the user typed.
+                    Me.Invoke(Sub() request.Credentials = New System.Net.NetworkCredential(FrmPara.TextBox3.Text, FrmPara.TextBox4.Text))
                     request.Method = System.Net.WebRequestMethods.Ftp.UploadFile
                     Dim Data() As Byte
                     ' The file is the one written by the download test at path. If it does not
@@ -808,7 +806,7 @@ Public Class FrmMain
 
         Try
             'Test de la connexion Internet (Ordinateur connecté à l'équipement réseau et l'a connexion Internet)
-            If My.Computer.Network.Ping("www.google.com") Then
+            If My.Computer.Network.Ping(ConfigurationManager.AppSettings("HoteConnexionInternet")) Then
                 'Connexion fonctionnelle
             End If
         Catch ex As Exception
