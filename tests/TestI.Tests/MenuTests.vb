@@ -54,12 +54,13 @@ Public Class MenuTests
     End Function
 
     ''' <summary>
-    ''' Tape les touches dans la fenêtre de TestI jusqu'à la fin du processus lancé : juste après
-    ''' son affichage, la fenêtre peut encore perdre les premières touches.
+    ''' Tape les touches dans la fenêtre de TestI, après un clic dans les détails qui lui donne le
+    ''' clavier (Xvfb n'a pas de gestionnaire de fenêtres), jusqu'à la fin du processus lancé : juste
+    ''' après son affichage, la fenêtre peut encore perdre les premières touches.
     ''' </summary>
     Private Function Touches(p As Process, cles As String) As Boolean
         For essai = 1 To 10
-            Commande("xdotool", "search --name ^TestI$ windowfocus --sync key " & cles)
+            Commande("xdotool", "search --name ^TestI$ windowfocus --sync mousemove --window %1 200 100 click 1 key " & cles)
             If p.WaitForExit(2000) Then Return True
         Next
         Return False
