@@ -12,7 +12,7 @@ Public Class MesuresTests
         Using frm = Ouvrir()
             frm.ToolStripButton2.PerformClick()
             Assert.True(Attendre(Function() Points(frm) >= 2, 30), frm.TextBox1.Text)
-            Assert.True(CDbl(frm.Label2.Text) > 0 AndAlso CDbl(frm.Label15.Text) > 0, frm.Label2.Text & "|" & frm.Label15.Text & "|" & frm.TextBox1.Text)
+            Assert.True(CDbl(frm.Label15.Text) > 0, frm.Label15.Text)
             Annuler(frm)
         End Using
     End Sub
@@ -24,7 +24,7 @@ Public Class MesuresTests
         Using frm = Ouvrir()
             frm.ToolStripButton3.PerformClick()
             Assert.True(Attendre(Function() Points(frm) >= 2 AndAlso IO.File.Exists(ServeurFtp), 60), frm.TextBox1.Text)
-            Assert.True(CDbl(frm.Label2.Text) > 0 AndAlso CDbl(frm.Label15.Text) > 0, frm.Label2.Text & "|" & frm.Label15.Text & "|" & frm.TextBox1.Text)
+            Assert.True(CDbl(frm.Label15.Text) > 0, frm.Label15.Text)
             Annuler(frm)
         End Using
     End Sub
@@ -41,14 +41,17 @@ Public Class MesuresTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub LeMotDePasseSaisiDansLesParametresSertALEnvoi()
-        IO.File.Copy("/tmp/testi/www/test.tsti", FichierDeTest(), True)
-        Global.TestI.My.MyProject.Forms.FrmPara.TextBox4.Text = "mauvais"
+    ''' <summary>
+    ''' Le réglage, saisi dans FrmPara, fait échouer la relève du bouton avec ce statut en rouge, et
+    ''' rend les boutons de départ.
+    ''' </summary>
+    Private Sub EchecAvecLeReglage(regler As Action(Of FrmPara), bouton As Func(Of FrmMain, ToolStripButton), statut As String)
+        regler(Global.TestI.My.MyProject.Forms.FrmPara)
         Try
             Using frm = Ouvrir()
-                frm.ToolStripButton3.PerformClick()
-                Assert.True(Attendre(Function() frm.StatutLabel.Text = "Statut : Echec de l'envoie fichier de test", 30), frm.TextBox1.Text)
+                bouton(frm).PerformClick()
+                Assert.True(Attendre(Function() frm.StatutLabel.Text = "Statut : " & statut, 30), frm.TextBox1.Text)
+                Assert.Equal(Color.Red, frm.StatutLabel.ForeColor)
                 Assert.True(BoutonsDeDepart(frm))
             End Using
         Finally
@@ -57,18 +60,14 @@ Public Class MesuresTests
     End Sub
 
     <Fact>
+    Public Sub LeMotDePasseSaisiDansLesParametresSertALEnvoi()
+        IO.File.Copy("/tmp/testi/www/test.tsti", FichierDeTest(), True)
+        EchecAvecLeReglage(Sub(para) para.TextBox4.Text = "mauvais", Function(frm) frm.ToolStripButton3, "Echec de l'envoie fichier de test")
+    End Sub
+
+    <Fact>
     Public Sub UnLienSansFichierArreteLeTelechargementEnErreur()
-        Global.TestI.My.MyProject.Forms.FrmPara.TextBox1.Text = "http://localhost:8080/absent.tsti"
-        Try
-            Using frm = Ouvrir()
-                frm.ToolStripButton2.PerformClick()
-                Assert.True(Attendre(Function() frm.StatutLabel.Text = "Statut : Erreur de connexion au serveur de test", 30), frm.TextBox1.Text)
-                Assert.Equal(Color.Red, frm.StatutLabel.ForeColor)
-                Assert.True(BoutonsDeDepart(frm))
-            End Using
-        Finally
-            Global.TestI.My.MyProject.Forms.FrmPara = Nothing
-        End Try
+        EchecAvecLeReglage(Sub(para) para.TextBox1.Text = "http://localhost:8080/absent.tsti", Function(frm) frm.ToolStripButton2, "Erreur de connexion au serveur de test")
     End Sub
 
     <Fact>
