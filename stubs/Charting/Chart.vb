@@ -9,12 +9,11 @@ Imports System.Drawing
 Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Enum AntiAliasingStyles
-        None = 0
-        Text = 1
+        Text
     End Enum
 
     Public Enum SeriesChartType
-        Line = 3
+        Line
     End Enum
 
     Public Class ChartArea
