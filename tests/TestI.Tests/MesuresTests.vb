@@ -1,5 +1,6 @@
 ' Contre les serveurs de test de stubs/servers.sh (dossier /tmp/testi).
 Public Class MesuresTests
+    Private Const FichierServi = "/tmp/testi/www/test.tsti"
     Private Const ServeurFtp = "/tmp/testi/ftp/test.tsti"
 
     Private Function Points(frm As FrmMain) As Integer
@@ -19,7 +20,7 @@ Public Class MesuresTests
 
     <Fact>
     Public Sub LEnvoiDeposeLeFichierSurLeServeurFtp()
-        IO.File.Copy("/tmp/testi/www/test.tsti", FichierDeTest(), True)
+        IO.File.Copy(FichierServi, FichierDeTest(), True)
         IO.File.Delete(ServeurFtp)
         Using frm = Ouvrir()
             frm.ToolStripButton3.PerformClick()
@@ -61,7 +62,7 @@ Public Class MesuresTests
 
     <Fact>
     Public Sub LeMotDePasseSaisiDansLesParametresSertALEnvoi()
-        IO.File.Copy("/tmp/testi/www/test.tsti", FichierDeTest(), True)
+        IO.File.Copy(FichierServi, FichierDeTest(), True)
         EchecAvecLeReglage(Sub(para) para.TextBox4.Text = "mauvais", Function(frm) frm.ToolStripButton3, "Echec de l'envoie fichier de test")
     End Sub
 
