@@ -21,6 +21,11 @@ Public Class FrmMain
     ''' re-arms them to 1.
     ''' </summary>
     Dim telecharger = 0
+    ''' <summary>
+    ''' The error of a download that failed, set by client_DownloadCompleted. The download worker
+    ''' ends in erreur on it.
+    ''' </summary>
+    Dim erreurTelechargement As Exception = Nothing
     Dim GO = 1
     Dim t1 = 1
     Dim t2 = 1
@@ -71,11 +76,14 @@ Public Class FrmMain
 
     ''' <summary>
     ''' Workers call this through Me.Invoke, so it runs on the UI thread and its own Me.Invoke calls
-    ''' run directly. An empty statut leaves the status label unchanged. It re-enables the three
-    ''' start buttons and disables cancel, since a worker that exits here does not report Cancelled.
+    ''' run directly. An empty statut leaves the status label unchanged. It stops the clock and the
+    ''' upload and delay timers, re-enables the three start buttons and disables cancel, since a
+    ''' worker that exits here does not report Cancelled.
     ''' </summary>
     Public Sub erreur(exeption As String, statut As String)
         Timer1.Stop()
+        TimerRelev.Stop()
+        TimerDelai.Stop()
         TextBox1.AppendText("[Erreur] : " & exeption)
         TextBox1.ScrollToCaret()
         If statut = "" Then
@@ -115,6 +123,7 @@ Public Class FrmMain
         bytesIn = 0
         totalBytes = 0
         telecharger = 0
+        erreurTelechargement = Nothing
         GO = 1
         t1 = 1
         t2 = 1
@@ -222,9 +231,13 @@ Public Class FrmMain
                     e.Cancel = True
                     Exit While
                 End If
+                If erreurTelechargement IsNot Nothing Then
+                    Me.Invoke(Sub() erreur(erreurTelechargement.Message, "Echec du téléchargement du fichier de test"))
+                    Exit While
+                End If
                 ' client_DownloadCompleted sets telecharger to 1 whenever a download ends without
-                ' cancellation. The same file is then downloaded again, so the measurement keeps
-                ' running over repeated downloads.
+                ' cancellation or error. The same file is then downloaded again, so the measurement
+                ' keeps running over repeated downloads.
                 If telecharger = 1 Then
                     Me.Invoke(Sub() Entrer("Redémarrage du téléchargement du fichier de test (" & lien & ") ..."))
 
@@ -266,8 +279,9 @@ Public Class FrmMain
                     End If
                     Me.Invoke(Sub() Entrer("Relève des données de vitesse ..."))
                     Thread.Sleep(500)
-                    ' SizeE is the number of bytes received between two reads of bytesIn, 500 ms
-                    ' apart. For example, reads of 1 250 000 and 1 500 000 give 250 000.
+                    ' SizeE is the speed in bytes per second: twice the number of bytes received
+                    ' between two reads of bytesIn, 500 ms apart. For example, reads of 1 250 000
+                    ' and 1 500 000 give 500 000.
                     RV1 = bytesIn
                     Thread.Sleep(500)
                     If BWDownload.CancellationPending Then
@@ -275,7 +289,7 @@ Public Class FrmMain
                         Exit While
                     End If
                     RV2 = bytesIn
-                    SizeE = RV2 - RV1
+                    SizeE = (RV2 - RV1) * 2
                     ' After a restart, bytesIn starts again near 0, so the difference can be
                     ' negative. It is clamped to 0 rather than recorded as a negative speed.
                     If (SizeE < 0) Then
@@ -306,8 +320,9 @@ Public Class FrmMain
                     Me.Invoke(Sub() Label6.Text = CurrentMbPerSec.ToString("N2"))
                     ' The X value is the elapsed-time text, not a number. The series has
                     ' IsXAxisQuantitative=False, so points are placed in arrival order and two
-                    ' points can share the same label.
-                    Me.Invoke(Sub() Chart1.Series("Series1").Points.AddXY(temps, SizeE))
+                    ' points can share the same label. The value is plotted in Ko, matching the
+                    ' chart caption.
+                    Me.Invoke(Sub() Chart1.Series("Series1").Points.AddXY(temps, SizeE / 1000))
                     If BWDownload.CancellationPending Then
                         e.Cancel = True
                         Exit While
@@ -349,8 +364,7 @@ Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Only e.Cancelled is checked. A download that ends with an error also takes the Else branch
-    ''' and triggers a restart.
+    ''' A download that ends with an error is not restarted: the worker reports it through erreur.
     ''' </summary>
     Private Sub client_DownloadCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles wc.DownloadFileCompleted
         'Arrêt du téléchargement
@@ -360,6 +374,8 @@ Public Class FrmMain
             Me.Invoke(Sub() TextBox1.ScrollToCaret())
             Me.Invoke(Sub() ToolStripButton2.Enabled = True)
             Me.Invoke(Sub() PictureBox1.Image = My.Resources.sucess)
+        ElseIf e.Error IsNot Nothing Then
+            erreurTelechargement = e.Error
         Else
             ' Re-arming t3 and t4 lets the next file change the status icon once again.
             telecharger = 1
@@ -623,11 +639,10 @@ Public Class FrmMain
                     ' exist, ReadAllBytes throws and the inner Catch stops the test.
                     Data = IO.File.ReadAllBytes(path)
                     Dim request_stream As IO.Stream = request.GetRequestStream
-                    request_stream.Write(Data, 0, Data.Length)
 
                     Dim BytesSent As Double = 0
                     ' The file goes out in chunks of at most 1024 bytes. For a 3000-byte file, the
-                    ' writes are 1024, 1024 and 951 bytes, then BytesSent becomes 3072 and the
+                    ' writes are 1024, 1024 and 952 bytes, then BytesSent becomes 3072 and the
                     ' loop ends.
                     While (BytesSent <= Data.Length)
                         'Permet de verifier si la barre de progression du téléchargement n'est pas definie et tente de la redéfinir
@@ -652,6 +667,7 @@ Public Class FrmMain
                             End If
                             If BWUpload.CancellationPending Then
                                 e.Cancel = True
+                                request.Abort()
                                 Exit Sub
                             End If
                         End If
@@ -659,7 +675,7 @@ Public Class FrmMain
                         ' empty file makes this 0/0; CInt of NaN throws, and the inner Catch
                         ' reports it.
                         Me.Invoke(Sub() ToolStripProgressBar1.Value = CInt(BytesSent * ToolStripProgressBar1.Maximum / Data.Length))
-                        Dim msize As Double = Data.Length - BytesSent - 1
+                        Dim msize As Double = Data.Length - BytesSent
                         If msize > 1024 Then
                             msize = 1024
                         End If
@@ -695,7 +711,8 @@ Public Class FrmMain
 
     ''' <summary>
     ''' With a 500 ms interval, ticks alternate. The first tick records byteTransfer, and the second
-    ''' computes the difference, so one sample per second covers the bytes written in 500 ms.
+    ''' computes the difference, so one sample per second covers the bytes written in 500 ms, doubled
+    ''' into bytes per second.
     ''' </summary>
     Private Sub TimerRelev_Tick(sender As Object, e As EventArgs) Handles TimerRelev.Tick
         If tick = 0 Then
@@ -704,7 +721,7 @@ Public Class FrmMain
         Else
             If tick = 1 Then
                 RVII = byteTransfer
-                SizeE2 = RVII - RVI
+                SizeE2 = (RVII - RVI) * 2
                 ' byteTransfer falls back near 0 at each new pass, so the difference can be
                 ' negative and is clamped to 0.
                 If (SizeE2 < 0) Then
@@ -823,9 +840,10 @@ Public Class FrmMain
         While (True)
             Me.Invoke(Sub() Entrer("Attente de réponse du serveur (" & lienD & ") ..."))
 
-            ' miliSeconds counts TimerDelai ticks (Interval 1), raised on the UI thread while Ping
-            ' blocks this worker.
+            ' TimerDelai ticks on the UI thread while Ping blocks this worker, but its ticks are far
+            ' coarser than its 1 ms interval: miliSeconds is set from chrono once the ping is over.
             Me.Invoke(Sub() TimerDelai.Start())
+            Dim chrono = Stopwatch.StartNew()
             Try
                 ' The Ping result is ignored, so a host that does not reply still produces a delay
                 ' value. Only an exception stops the loop.
@@ -835,7 +853,9 @@ Public Class FrmMain
                 Me.Invoke(Sub() erreur(ex.Message, "Echec de connexion"))
                 Exit While
             End Try
+            chrono.Stop()
             Me.Invoke(Sub() TimerDelai.Stop())
+            miliSeconds = chrono.ElapsedMilliseconds
             Me.Invoke(Sub() Label29.Text = miliSeconds.ToString())
 
             nbeMoy2 += 1
@@ -845,7 +865,7 @@ Public Class FrmMain
             Dim AverageDelayMs As Double = moy2 / nbeMoy2
             Me.Invoke(Sub() Label31.Text = AverageDelayMs.ToString("N2"))
             Me.Invoke(Sub() Chart1.Series("Series1").Points.AddXY(temps, miliSeconds))
-            ' The counter must be reset here, or the next ping's count would start from this one.
+            ' TimerDelai's ticks count from 0 again during the next ping.
             miliSeconds = 0
             If BWDelai.CancellationPending Then
                 e.Cancel = True
