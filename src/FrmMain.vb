@@ -64,7 +64,7 @@ Public Class FrmMain
 #End Region
 
 #Region "Form"
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     End Sub
 #End Region
 
@@ -106,7 +106,7 @@ Public Class FrmMain
     ''' This runs on a worker thread, so every control access goes through Me.Invoke. The loop below
     ''' ends only on cancellation or on an exception.
     ''' </summary>
-    Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BWDownload.DoWork
+    Private Sub BWDownload_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BWDownload.DoWork
         'Préparations diverses 
         Me.Invoke(Sub() PictureBox1.Image = My.Resources.fichier)
         Me.Invoke(Sub() StatutLabel.Text = "Statut : Préparation ...")
@@ -389,7 +389,7 @@ Public Class FrmMain
     ''' so controls are used directly. Only a cancelled run is handled here; other exits go through
     ''' erreur.
     ''' </summary>
-    Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BWDownload.RunWorkerCompleted
+    Private Sub BWDownload_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BWDownload.RunWorkerCompleted
         'Tache terminer
         If e.Cancelled Then
             StatutLabel.Text = "Statut : Relève annulé"
