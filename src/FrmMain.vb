@@ -309,13 +309,12 @@ Public Class FrmMain
                     Dim AverageBytesPerSec As Double = moy / nbeMoy
                     Dim AverageKbPerSec = AverageBytesPerSec / 1000
                     Dim AverageMbPerSec = AverageBytesPerSec / 1000000
-                    Dim CurrentBytesPerSec = SizeE
                     Dim CurrentKbPerSec = SizeE / 1000
                     Dim CurrentMbPerSec = SizeE / 1000000
                     Me.Invoke(Sub() Label15.Text = AverageBytesPerSec.ToString("N2"))
                     Me.Invoke(Sub() Label16.Text = AverageKbPerSec.ToString("N2"))
                     Me.Invoke(Sub() Label17.Text = AverageMbPerSec.ToString("N2"))
-                    Me.Invoke(Sub() Label2.Text = CurrentBytesPerSec.ToString("N2"))
+                    Me.Invoke(Sub() Label2.Text = SizeE.ToString("N2"))
                     Me.Invoke(Sub() Label4.Text = CurrentKbPerSec.ToString("N2"))
                     Me.Invoke(Sub() Label6.Text = CurrentMbPerSec.ToString("N2"))
                     ' The X value is the elapsed-time text, not a number. The series has
@@ -734,18 +733,17 @@ Public Class FrmMain
                 End If
                 moy2 += SizeE2
                 nbeMoy2 += 1
-                Dim moy1 As Double = moy2 / nbeMoy2
-                Dim moy4 = moy1 / 1000
-                Dim moy5 = moy1 / 1000000
-                Dim speed1 = SizeE2
-                Dim speed2 = SizeE2 / 1000
-                Dim speed3 = SizeE2 / 1000000
-                Label15.Text = moy1.ToString("N2")
-                Label16.Text = moy4.ToString("N2")
-                Label17.Text = moy5.ToString("N2")
-                Label2.Text = speed1.ToString("N2")
-                Label4.Text = speed2.ToString("N2")
-                Label6.Text = speed3.ToString("N2")
+                Dim AverageBytesPerSec As Double = moy2 / nbeMoy2
+                Dim AverageKbPerSec = AverageBytesPerSec / 1000
+                Dim AverageMbPerSec = AverageBytesPerSec / 1000000
+                Dim CurrentKbPerSec = SizeE2 / 1000
+                Dim CurrentMbPerSec = SizeE2 / 1000000
+                Label15.Text = AverageBytesPerSec.ToString("N2")
+                Label16.Text = AverageKbPerSec.ToString("N2")
+                Label17.Text = AverageMbPerSec.ToString("N2")
+                Label2.Text = SizeE2.ToString("N2")
+                Label4.Text = CurrentKbPerSec.ToString("N2")
+                Label6.Text = CurrentMbPerSec.ToString("N2")
                 ' The value is plotted in Ko, matching the chart caption.
                 Chart1.Series("Series1").Points.AddXY(temps, SizeE2 / 1000)
                 tick = 0
