@@ -338,12 +338,12 @@ Public Class FrmMain
 
     Private Sub client_ProgressChanged(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles wc.DownloadProgressChanged
         'Calcule du pourcentage de téléchargement
-        bytesIn = Double.Parse(e.BytesReceived.ToString())
-        totalBytes = Double.Parse(e.TotalBytesToReceive.ToString())
+        bytesIn = e.BytesReceived
+        totalBytes = e.TotalBytesToReceive
         ' TotalBytesToReceive comes from the server's length header. Links without one are refused
         ' before the download starts.
         Dim ProgressPercent As Double = bytesIn / totalBytes * 100
-        Me.Invoke(Sub() ToolStripProgressBar1.Value = Integer.Parse(Math.Truncate(ProgressPercent).ToString()))
+        Me.Invoke(Sub() ToolStripProgressBar1.Value = CInt(Math.Truncate(ProgressPercent)))
         If ToolStripProgressBar1.Value > 99 Then
             ' t1 shows the restart message once per finished file. nbeMoy > 1 keeps it hidden
             ' until at least two samples exist. t1 is re-armed as soon as progress drops below 100
