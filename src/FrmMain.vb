@@ -627,7 +627,6 @@ Public Class FrmMain
                 Me.Invoke(Sub() Entrer("Redémarrage de l'envoie fichier de test (" & path & ") ..."))
                 Try
                     Dim request As System.Net.FtpWebRequest
-                    Dim response As System.Net.FtpWebResponse = Nothing
                     request = System.Net.WebRequest.Create(lien2)
                     ' The user name and password come from the settings dialog each time a pass
                     ' starts, read on the UI thread, whose FrmPara holds what the user typed.
